@@ -62,7 +62,7 @@ Public Class Form1
         ' The API copies the value into the space-filled buffer and ends it with a NUL, so only
         ' the text before the NUL is kept. For example, a stored "True" gives a NUL at position 5
         ' and Left(work, 4) = "True".
-        value = Microsoft.VisualBasic.Left(work, InStr(work, Chr$(0)) - 1)
+        value = Microsoft.VisualBasic.Left(work, InStr(work, Chr(0)) - 1)
 
         Return (value)
 

@@ -1,0 +1,18 @@
+Module Module1
+
+    ''' <summary>
+    ''' 1 when the settings dialog switched the main window's TopMost off, else 0.
+    ''' </summary>
+    Public toppy As Integer
+
+    ''' <summary>
+    ''' The stored BrowserSelect value: "Registry" or "Files".
+    ''' </summary>
+    Public brselect As String
+
+    ''' <summary>
+    ''' The browser newly chosen in the settings dialog, handed to the main window.
+    ''' </summary>
+    Public overbr As String
+
+End Module
