@@ -707,17 +707,20 @@ Public Class Form1
 
         If result = DialogResult.OK Then
 
-            ' RadioButton1 re-reads the registry browser and persists it. RadioButton2 copies the
-            ' current browser into overbr.
+            ' RadioButton1 re-reads the registry browser and persists it. RadioButton2 takes the
+            ' browser that Form2 put in overbr, when a new one was chosen.
             If form2.RadioButton1.Checked Then
 
                 Main2()
 
-            ElseIf form2.RadioButton2.Checked Then
+            ElseIf form2.RadioButton2.Checked AndAlso overbr <> Nothing Then
 
-                overbr = browser
+                browser = overbr
+                overbr = Nothing
 
             End If
+
+            brselect = GetIni("config", "BrowserSelect", "", path & "\config.ini")
 
             If form2.RadioButton5.Checked Then
 
@@ -754,11 +757,9 @@ Public Class Form1
 
             End If
 
-            ' config() runs only on OK, so after Cancel the window stays not-topmost even if it
-            ' was topmost before.
-            Call config()
-
         End If
+
+        Call config()
 
     End Sub
 

@@ -58,7 +58,8 @@ Public MustInherit Class Launcher
 
     ''' <summary>
     ''' Runs action and answers the modal windows it opens, in order, each with the next step; returns
-    ''' their texts (a message box's message, else the window's title).
+    ''' their texts (a message box's message, else the window's title). A step runs from the window's
+    ''' message loop, so a window that it opens in turn is answered by the step after it.
     ''' </summary>
     Protected Function Answering(ByVal action As Action, ByVal ParamArray steps As Action(Of Form)()) As List(Of String)
         Dim texts As New List(Of String)
@@ -70,7 +71,7 @@ Public MustInherit Class Launcher
                 If texts.Count < steps.Length AndAlso seen.Add(top) Then
                     Dim message = top.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                     texts.Add(If(message Is Nothing, top.Text, CStr(message.GetValue(top))))
-                    steps(texts.Count - 1)(top)
+                    top.BeginInvoke(steps(texts.Count - 1), top)
                 End If
             End Sub
         timer.Start()
@@ -84,6 +85,18 @@ Public MustInherit Class Launcher
 
     Protected Shared Function Reply(ByVal answer As DialogResult) As Action(Of Form)
         Return Sub(box) box.DialogResult = answer
+    End Function
+
+    Protected Shared ReadOnly Yes As Action(Of Form) = Reply(DialogResult.Yes)
+    Protected Shared ReadOnly No As Action(Of Form) = Reply(DialogResult.No)
+    Protected Shared ReadOnly OK As Action(Of Form) = Reply(DialogResult.OK)
+
+    ''' <summary>
+    ''' Types text in the keyword box and clicks 検索開始, answering the confirmation.
+    ''' </summary>
+    Protected Function Search(ByVal text As String, ByVal answer As Action(Of Form)) As List(Of String)
+        Main.ComboBox1.Text = text
+        Return Answering(AddressOf Main.Button3.PerformClick, answer)
     End Function
 
     ''' <summary>

@@ -5,17 +5,9 @@ Public Class MainWindowTests
     Inherits Launcher
 
     Private Const Keyword As String = "メモリ 4GB"
-    Private ReadOnly Yes As Action(Of Form) = Reply(DialogResult.Yes)
-    Private ReadOnly No As Action(Of Form) = Reply(DialogResult.No)
-    Private ReadOnly OK As Action(Of Form) = Reply(DialogResult.OK)
 
     Private Function Items() As String()
         Return Main.ComboBox1.Items.Cast(Of String).ToArray()
-    End Function
-
-    Private Function Search(ByVal text As String, ByVal answer As Action(Of Form)) As List(Of String)
-        Main.ComboBox1.Text = text
-        Return Answering(AddressOf Main.Button3.PerformClick, answer)
     End Function
 
     Private Function Logged(ByVal ParamArray urls As String()) As String()
