@@ -42,11 +42,10 @@ Public MustInherit Class Launcher
     ''' <summary>
     ''' Makes and shows the main window as the start does; its Load event reads or writes config.ini.
     ''' </summary>
-    Protected Function Start() As Form1
+    Protected Sub Start()
         Main = New Form1()
         Main.Show()
-        Return Main
-    End Function
+    End Sub
 
     Protected Sub WriteConfig(ParamArray lines As String())
         File.WriteAllLines(Config, {"[config]"}.Concat(lines))

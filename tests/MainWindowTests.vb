@@ -46,7 +46,7 @@ Public Class MainWindowTests
     Public Sub OtherConfigValuesFallBackAndNoHistoryIsNoError()
         WriteConfig("AutoComplete=on", "TopMost=true", "Style=checkbox")
 
-        Assert.Empty(Answering(Sub() Start(), OK))
+        Assert.Empty(Answering(AddressOf Start, OK))
         Assert.False(Main.TopMost)
         Assert.False(Main.最前面で表示ToolStripMenuItem.Checked)
         Assert.Equal(AutoCompleteMode.None, Main.ComboBox1.AutoCompleteMode)
