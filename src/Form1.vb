@@ -129,6 +129,7 @@ Public Class Form1
         If regKey IsNot Nothing Then
 
             Dim temp As String = CType(regKey.GetValue(String.Empty), String)
+            regKey.Close()
 
             ' In VB, comparing a string to Nothing is also true for "", so a missing or empty
             ' default value both return "".

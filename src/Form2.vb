@@ -115,6 +115,7 @@ Public Class Form2
 
         If Not regKey Is Nothing Then
             Dim sValue As String = Convert.ToString(regKey.GetValue(String.Empty))
+            regKey.Close()
 
             If sValue = vbNullString Then
                 Return exePath

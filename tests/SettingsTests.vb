@@ -74,12 +74,15 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub TopMostComesBackAfterOk()
+    Public Sub TopMostComesBackAfterOkAndCancel()
         WriteConfig("TopMost=True", "Browser=" & DefaultBrowser)
         Start()
 
         Settings(Sub(dialog) dialog.Button1.PerformClick())
+        Assert.True(Main.TopMost)
+        Assert.True(Main.最前面で表示ToolStripMenuItem.Checked)
 
+        Settings(Sub(dialog) dialog.Button3.PerformClick())
         Assert.True(Main.TopMost)
         Assert.True(Main.最前面で表示ToolStripMenuItem.Checked)
     End Sub
