@@ -45,15 +45,13 @@ Public Class Form1
         ByVal Filename As String) _
         As String
 
-        Dim Result As Integer
-        Dim value As String
         Dim work As String
 
         ' The buffer is 255 characters and one slot goes to the terminating NUL, so the longest
         ' value that comes back whole is 254 characters.
         work = Space$(255)
 
-        Result = GetPrivateProfileString( _
+        GetPrivateProfileString( _
             ApName, _
             KeyName, _
             Defaults, _
@@ -62,9 +60,7 @@ Public Class Form1
         ' The API copies the value into the space-filled buffer and ends it with a NUL, so only
         ' the text before the NUL is kept. For example, a stored "True" gives a NUL at position 5
         ' and Left(work, 4) = "True".
-        value = Microsoft.VisualBasic.Left(work, InStr(work, Chr(0)) - 1)
-
-        Return (value)
+        Return Microsoft.VisualBasic.Left(work, InStr(work, Chr(0)) - 1)
 
     End Function
 
@@ -74,9 +70,7 @@ Public Class Form1
         ByVal Param As String, _
         ByVal Filename As String)
 
-        Dim Result As Integer
-
-        Result = WritePrivateProfileString(ApName, KeyName, Param, Filename)
+        WritePrivateProfileString(ApName, KeyName, Param, Filename)
 
     End Sub
 
@@ -179,7 +173,6 @@ Public Class Form1
 
         Me.FormBorderStyle = FormBorderStyle.FixedSingle
 
-        ReDim Archks(29)
         ' The order of this array is a contract: Archks(n) is CheckBox(n+1). The index loops in
         ' main and the style loops depend on this, so new boxes go on the end.
         Archks = New CheckBox() {CheckBox1, CheckBox2, CheckBox3, CheckBox4, CheckBox5, CheckBox6, CheckBox7, CheckBox8, CheckBox9, CheckBox10, CheckBox11, CheckBox12, CheckBox13, CheckBox14, CheckBox15, CheckBox16, CheckBox17, CheckBox18, CheckBox19, CheckBox20, CheckBox21, CheckBox22, CheckBox23, CheckBox24, CheckBox25, CheckBox26, CheckBox27, CheckBox28, CheckBox29, CheckBox30}
@@ -682,9 +675,6 @@ Public Class Form1
 
         End If
 
-        b = 0
-        i = 0
-
     End Sub
 
     Private Sub 詳細設定ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 詳細設定ToolStripMenuItem.Click
@@ -704,7 +694,7 @@ Public Class Form1
         End If
 
         Dim form2 As New Form2
-        Dim result As DialogResult = form2.ShowDialog(CType(Me, IWin32Window))
+        Dim result As DialogResult = form2.ShowDialog(Me)
 
         If result = DialogResult.OK Then
 
@@ -803,35 +793,25 @@ Public Class Form1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         Dim lo As Integer = 0
-        Dim i As Integer = 0
 
         ' Ticks every shop box in Archks order.
         For lo = 0 To Archks.Length - 1 Step 1
 
             Archks(lo).Checked = True
-            i += 1
 
         Next lo
-
-        lo = 0
-        i = 0
 
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
         Dim lo As Integer = 0
-        Dim i As Integer = 0
 
         For lo = 0 To Archks.Length - 1 Step 1
 
             Archks(lo).Checked = False
-            i += 1
 
         Next lo
-
-        lo = 0
-        i = 0
 
     End Sub
 

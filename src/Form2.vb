@@ -306,7 +306,7 @@ Public Class Form2
 
         If lnk Then
             'ドロップしたものをショートカットのリンク先に変換
-            Dim cfile As String = Me.wsh(e.Data.GetData(DataFormats.FileDrop)(0))
+            Dim cfile As String = Me.wsh(file)
             Dim exe As Boolean = HasString(cfile, ".exe")
             'exeのみ受け入れ。それ以外はMsgboxに怒られて終わる
             If exe Then
@@ -318,7 +318,7 @@ Public Class Form2
             Dim exe As Boolean = HasString(file, ".exe")
             'exeのみ受け入れ。それ以外はMsgboxに怒られて終わる
             If exe Then
-                Me.Label1.Text = e.Data.GetData(DataFormats.FileDrop)(0)
+                Me.Label1.Text = file
             Else
                 MsgBox("拡張子が異常です。")
             End If
