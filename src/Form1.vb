@@ -60,7 +60,7 @@ Public Class Form1
         ' The API copies the value into the space-filled buffer and ends it with a NUL, so only
         ' the text before the NUL is kept. For example, a stored "True" gives a NUL at position 5
         ' and Left(work, 4) = "True".
-        Return Microsoft.VisualBasic.Left(work, InStr(work, Chr(0)) - 1)
+        Return Microsoft.VisualBasic.Left(work, InStr(work, vbNullChar) - 1)
 
     End Function
 

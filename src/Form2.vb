@@ -36,7 +36,7 @@ Public Class Form2
         GetIni = Space(255)
         GetPrivateProfileString(ApName, KeyName, Defaults, GetIni, Len(GetIni), Filename)
         ' Keeps only the text before the first NUL, dropping the leftover space padding.
-        GetIni = Microsoft.VisualBasic.Left(GetIni, InStr(GetIni, Chr(0)) - 1)
+        GetIni = Microsoft.VisualBasic.Left(GetIni, InStr(GetIni, vbNullChar) - 1)
     End Function
     Public Sub PutIni(ByVal ApName As String, ByVal KeyName As String, ByVal Param As String, ByVal Filename As String)
         WritePrivateProfileString(ApName, KeyName, Param, Filename)
@@ -44,19 +44,19 @@ Public Class Form2
 
     Private Sub browser1()
         If RadioButton1.Checked Then
-            Panel1.Enabled = 0
+            Panel1.Enabled = False
         Else
-            Panel1.Enabled = 1
+            Panel1.Enabled = True
         End If
     End Sub
 
     Private Sub browser2()
         If RadioButton3.Checked Then
-            Label1.Enabled = 0
-            ListBox1.Enabled = 1
+            Label1.Enabled = False
+            ListBox1.Enabled = True
         Else
-            Label1.Enabled = 1
-            ListBox1.Enabled = 0
+            Label1.Enabled = True
+            ListBox1.Enabled = False
         End If
     End Sub
     Private i As Integer = 0
@@ -206,11 +206,11 @@ Public Class Form2
     End Sub
 
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
-        Panel1.Enabled = 0
+        Panel1.Enabled = False
     End Sub
 
     Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
-        Panel1.Enabled = 1
+        Panel1.Enabled = True
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -236,7 +236,7 @@ Public Class Form2
                 ElseIf RadioButton4.Checked Then
                     ' Must match Label1's designer text exactly. This is how "no file chosen yet"
                     ' is detected.
-                    If Label1.Text = "ここにファイルをドラッグ＆ドロップするか" + Chr(13) + Chr(10) + "参照ボタンからファイルを選択してください。" + Chr(13) + Chr(10) + "ショートカット(.lnk)も利用可能です。" Then
+                    If Label1.Text = "ここにファイルをドラッグ＆ドロップするか" + vbCrLf + "参照ボタンからファイルを選択してください。" + vbCrLf + "ショートカット(.lnk)も利用可能です。" Then
                         If browser = vbNullString Then
                             MsgBox("参照先のファイルが選択されていません。")
                             Exit Sub
@@ -326,8 +326,8 @@ Public Class Form2
     End Sub
 
     Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
-        Label1.Enabled = 1
-        ListBox1.Enabled = 0
+        Label1.Enabled = True
+        ListBox1.Enabled = False
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -359,7 +359,7 @@ Public Class Form2
 
     Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
         If RadioButton3.Checked Then
-            ListBox1.Enabled = 1
+            ListBox1.Enabled = True
             ' Fills the list only the first time, so toggling the option again adds no duplicates.
             If i = 0 Then
                 main3()
@@ -368,7 +368,7 @@ Public Class Form2
 
             End If
         Else
-            ListBox1.Enabled = 0
+            ListBox1.Enabled = False
         End If
     End Sub
 
