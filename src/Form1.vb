@@ -78,23 +78,23 @@ Public Class Form1
     ''' Detects the browser from the registry, stores it as the Browser key with
     ''' BrowserSelect=Registry, and makes it the one used for launches.
     ''' </summary>
-    Private Sub Main2()
+    Private Sub UseDefaultBrowser()
 
-        Dim aa As String = GetDefaultBrowserExePath()
+        Dim defaultBrowser As String = GetDefaultBrowserExePath()
 
-        PutIni("config", "Browser", aa, path & "\config.ini")
+        PutIni("config", "Browser", defaultBrowser, path & "\config.ini")
         PutIni("config", "BrowserSelect", "Registry", path & "\config.ini")
 
-        browser = aa
+        browser = defaultBrowser
 
     End Sub
 
-    Private Sub config()
+    Private Sub RestoreTopMost()
 
 
-        ' toppy = 1 means the settings handler switched TopMost off before showing Form2. This
+        ' wasTopMost = 1 means the settings handler switched TopMost off before showing Form2. This
         ' puts it back, and 0 leaves things as they are.
-        If toppy = 1 Then
+        If wasTopMost = 1 Then
 
             Me.TopMost = True
             最前面で表示ToolStripMenuItem.Checked = True
@@ -115,7 +115,7 @@ Public Class Form1
     ''' </summary>
     Private Function _GetDefaultExePath(ByVal keyPath As String) As String
 
-        Dim browser As String = ""
+        Dim exePath As String = ""
         Dim regKey As Microsoft.Win32.RegistryKey = Nothing
 
         regKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(keyPath)
@@ -128,13 +128,13 @@ Public Class Form1
             ' In VB, comparing a string to Nothing is also true for "", so a missing or empty
             ' default value both return "".
             If temp = Nothing Then
-                Return browser
+                Return exePath
             End If
 
             temp = temp.Trim()
 
             If temp.Length = 0 Then
-                Return browser
+                Return exePath
             End If
 
             ' A quoted command keeps the text between the quotes. For `"C:\Program Files\B\b.exe"
@@ -146,7 +146,7 @@ Public Class Form1
 
                 ' An opening quote with no closing one leaves the result "".
                 If lastQuote <> -1 Then
-                    browser = temp.Substring(1, lastQuote - 1)
+                    exePath = temp.Substring(1, lastQuote - 1)
                 End If
                 
             Else
@@ -156,16 +156,16 @@ Public Class Form1
                 Dim firstSpace As Integer = temp.IndexOf(" "c)
 
                 If firstSpace <> -1 Then
-                    browser = temp.Substring(0, firstSpace)
+                    exePath = temp.Substring(0, firstSpace)
                 Else
-                    browser = temp
+                    exePath = temp
                 End If
 
             End If
 
         End If
 
-        Return browser
+        Return exePath
 
     End Function
 
@@ -174,7 +174,7 @@ Public Class Form1
         Me.FormBorderStyle = FormBorderStyle.FixedSingle
 
         ' The order of this array is a contract: Archks(n) is CheckBox(n+1). The index loops in
-        ' main and the style loops depend on this, so new boxes go on the end.
+        ' StartSearch and the style loops depend on this, so new boxes go on the end.
         Archks = New CheckBox() {CheckBox1, CheckBox2, CheckBox3, CheckBox4, CheckBox5, CheckBox6, CheckBox7, CheckBox8, CheckBox9, CheckBox10, CheckBox11, CheckBox12, CheckBox13, CheckBox14, CheckBox15, CheckBox16, CheckBox17, CheckBox18, CheckBox19, CheckBox20, CheckBox21, CheckBox22, CheckBox23, CheckBox24, CheckBox25, CheckBox26, CheckBox27, CheckBox28, CheckBox29, CheckBox30}
 
         Call Setting()
@@ -204,7 +204,7 @@ Public Class Form1
                 PutIni("config", "Style", "Button", path & "\config.ini")
 
 
-                Call Main2()
+                Call UseDefaultBrowser()
 
                 ComboBox1.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
                 ComboBox1.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
@@ -253,9 +253,9 @@ Public Class Form1
 
             ' Every GetIni here defaults to "". A missing key therefore falls to the Else branch:
             ' not topmost and no autocomplete.
-            Dim toppy_config As String = GetIni("config", "TopMost", "", path & "\config.ini")
+            Dim topmost_config As String = GetIni("config", "TopMost", "", path & "\config.ini")
 
-            If toppy_config = "True" Then
+            If topmost_config = "True" Then
 
                 '最前面に表示にする
 
@@ -271,7 +271,7 @@ Public Class Form1
 
             End If
 
-            toppy_config = Nothing
+            topmost_config = Nothing
 
             Dim AutoComp As String = GetIni("config", "AutoComplete", "", path & "\config.ini")
 
@@ -356,7 +356,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub main()
+    Private Sub StartSearch()
 
         'チェックの数を数える
         Dim b As Integer
@@ -520,11 +520,11 @@ Public Class Form1
 
                 If ret = DialogResult.Yes Then
 
-                    Dim MainChk1 As Integer = 0
-                    Dim MainChk2 As Integer = 0
-                    Dim MainChk3 As Integer = 0
+                    Dim sjisDone As Integer = 0
+                    Dim eucDone As Integer = 0
+                    Dim utf8Done As Integer = 0
 
-                    ' Each encoded keyword is built at most once per search, and its MainChk flag
+                    ' Each encoded keyword is built at most once per search, and its Done flag
                     ' stops it being rebuilt for later checked boxes. Shift_JIS text feeds most
                     ' shop URLs, EUC-JP text feeds ark, PC DEPOT, the Yahoo and Rakuten shopping
                     ' and auction searches and 2ch, and UTF-8 text feeds TSUKUMO, 1's and Yahoo!
@@ -534,7 +534,7 @@ Public Class Form1
                         If Archks(i2).CheckState = CheckState.Checked Then
 
 
-                            If MainChk1 = 0 AndAlso (i2 = 1 Or 2 Or 3 Or 4 Or 6 Or 7 Or 8 Or 9 Or 11 Or 12 Or 14 Or 15 Or 17 Or 18 Or 19 Or 20 Or 21 Or 22 Or 23 Or 28) Then
+                            If sjisDone = 0 AndAlso (i2 = 1 Or 2 Or 3 Or 4 Or 6 Or 7 Or 8 Or 9 Or 11 Or 12 Or 14 Or 15 Or 17 Or 18 Or 19 Or 20 Or 21 Or 22 Or 23 Or 28) Then
 
                                 Dim ct As Encoding
                                 ct = System.Text.Encoding.GetEncoding("Shift_JIS")
@@ -543,27 +543,27 @@ Public Class Form1
                                 ' keyword gives different escapes per encoding. Plain ASCII is
                                 ' identical in all three: "HDD 1TB" becomes "HDD+1TB".
                                 sjisText = HttpUtility.UrlEncode(targetBytes)
-                                MainChk1 = 1
+                                sjisDone = 1
 
                             End If
 
-                            If MainChk2 = 0 AndAlso (i2 = 5 Or 10 Or 24 Or 25 Or 26 Or 27 Or 30) Then
+                            If eucDone = 0 AndAlso (i2 = 5 Or 10 Or 24 Or 25 Or 26 Or 27 Or 30) Then
 
                                 Dim ct As Encoding
                                 ct = System.Text.Encoding.GetEncoding("EUC-JP")
                                 Dim targetBytes As Byte() = ct.GetBytes(ComboBox1.Text)
                                 eucText = HttpUtility.UrlEncode(targetBytes)
-                                MainChk2 = 1
+                                eucDone = 1
 
                             End If
 
-                            If MainChk3 = 0 AndAlso (i2 = 13 Or 16) Then
+                            If utf8Done = 0 AndAlso (i2 = 13 Or 16) Then
 
                                 Dim ct As Encoding
                                 ct = System.Text.Encoding.GetEncoding("UTF-8")
                                 Dim targetBytes As Byte() = ct.GetBytes(ComboBox1.Text)
                                 utf8Text = HttpUtility.UrlEncode(targetBytes)
-                                MainChk3 = 1
+                                utf8Done = 1
 
                             End If
 
@@ -679,17 +679,17 @@ Public Class Form1
 
     Private Sub 詳細設定ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 詳細設定ToolStripMenuItem.Click
 
-        ' TopMost is switched off while Form2 is open, and toppy records whether it was on.
+        ' TopMost is switched off while Form2 is open, and wasTopMost records whether it was on.
         ' Clearing the menu check also fires its CheckedChanged handler.
         If TopMost = True Then
 
             TopMost = False
             最前面で表示ToolStripMenuItem.Checked = False
-            toppy = 1
+            wasTopMost = 1
 
         Else
 
-            toppy = 0
+            wasTopMost = 0
 
         End If
 
@@ -699,15 +699,15 @@ Public Class Form1
         If result = DialogResult.OK Then
 
             ' RadioButton1 re-reads the registry browser and persists it. RadioButton2 takes the
-            ' browser that Form2 put in overbr, when a new one was chosen.
+            ' browser that Form2 put in chosenBrowser, when a new one was chosen.
             If form2.RadioButton1.Checked Then
 
-                Main2()
+                UseDefaultBrowser()
 
-            ElseIf form2.RadioButton2.Checked AndAlso overbr <> Nothing Then
+            ElseIf form2.RadioButton2.Checked AndAlso chosenBrowser <> Nothing Then
 
-                browser = overbr
-                overbr = Nothing
+                browser = chosenBrowser
+                chosenBrowser = Nothing
 
             End If
 
@@ -725,7 +725,6 @@ Public Class Form1
 
             End If
             Dim x As Integer
-            Dim yuiq As Integer
             If form2.RadioButton7.Checked Then
 
 
@@ -739,18 +738,18 @@ Public Class Form1
             ElseIf form2.RadioButton8.Checked Then
 
 
-                For yuiq = 0 To Archks.Length - 1 Step 1
+                For x = 0 To Archks.Length - 1 Step 1
 
-                    Archks(yuiq).Appearance = Appearance.Normal
-                    Archks(yuiq).TextAlign = ContentAlignment.MiddleLeft
+                    Archks(x).Appearance = Appearance.Normal
+                    Archks(x).TextAlign = ContentAlignment.MiddleLeft
 
-                Next yuiq
+                Next x
 
             End If
 
         End If
 
-        Call config()
+        Call RestoreTopMost()
 
     End Sub
 
@@ -826,7 +825,7 @@ Public Class Form1
         ' Enter in the keyword box starts the same search as Button3.
         If e.KeyChar = ControlChars.Cr Then
 
-            Call main()
+            Call StartSearch()
 
         End If
 
@@ -834,17 +833,17 @@ Public Class Form1
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-        Call main()
+        Call StartSearch()
 
     End Sub
 
     Private Sub 検索履歴の表示ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 検索履歴の表示ToolStripMenuItem.Click
 
-        Dim dialog_2 As System.Windows.Forms.DialogResult
+        Dim dialog As System.Windows.Forms.DialogResult
 
-        dialog_2 = MessageBox.Show("検索履歴を表示しますか？", "確認", MessageBoxButtons.YesNo)
+        dialog = MessageBox.Show("検索履歴を表示しますか？", "確認", MessageBoxButtons.YesNo)
 
-        If dialog_2 = DialogResult.Yes Then
+        If dialog = DialogResult.Yes Then
 
             Dim read_his As String = path & "\search_history.ini"
 
@@ -860,9 +859,9 @@ Public Class Form1
 
 
                 ' The whole history file is shown in one message box, one keyword per line.
-                Dim reader As String = System.IO.File.ReadAllText(read_his)
+                Dim history As String = System.IO.File.ReadAllText(read_his)
 
-                MsgBox(reader)
+                MsgBox(history)
 
             End If
 

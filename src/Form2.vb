@@ -20,10 +20,10 @@ Public Class Form2
     ''' </summary>
     Dim path As String = System.Windows.Forms.Application.StartupPath
     ''' <summary>
-    ''' Set to 1 when Main finds no path. Button1_Click then exits before anything is written,
+    ''' Set to 1 when SaveListBrowser finds no path. Button1_Click then exits before anything is written,
     ''' including the AutoComplete and Style settings.
     ''' </summary>
-    Dim f As Integer = 0
+    Dim noPath As Integer = 0
     Dim browser As String
     Dim br As String
     Dim wsc As New WshShellClass
@@ -42,7 +42,7 @@ Public Class Form2
         WritePrivateProfileString(ApName, KeyName, Param, Filename)
     End Sub
 
-    Private Sub browser1()
+    Private Sub SyncBrowserPanel()
         If RadioButton1.Checked Then
             Panel1.Enabled = False
         Else
@@ -50,7 +50,7 @@ Public Class Form2
         End If
     End Sub
 
-    Private Sub browser2()
+    Private Sub SyncListOrFile()
         If RadioButton3.Checked Then
             Label1.Enabled = False
             ListBox1.Enabled = True
@@ -59,8 +59,8 @@ Public Class Form2
             ListBox1.Enabled = False
         End If
     End Sub
-    Private i As Integer = 0
-    Private Sub Main()
+    Private listFilled As Integer = 0
+    Private Sub SaveListBrowser()
         Dim keyPath As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\App Paths\"
         Dim app As String
         app = ListBox1.SelectedItem
@@ -79,26 +79,26 @@ Public Class Form2
                 ' double quotes.
                 Dim c As Char() = """"
                 PutIni("config", "Browser", value.Trim(c), path & "\config.ini")
-                overbr = value.Trim(c)
-                f = 0
+                chosenBrowser = value.Trim(c)
+                noPath = 0
             Else
                 MsgBox("レジストリキーが存在しません。")
-                f = 1
+                noPath = 1
             End If
         Catch e As NullReferenceException
             ' レジストリキーの読み込み時に発生した例外をキャッチした時の処理
             MsgBox("レジストリ［" + keyPath + "］の［" + subKey + "］がありません。")
-            f = 1
+            noPath = 1
         End Try
     End Sub
     ''' <summary>
     ''' Stores the path found for the current default browser. This may be "" if none is found.
     ''' BrowserSelect is not written.
     ''' </summary>
-    Private Sub Main2()
-        Dim path As String
-        path = GetDefaultBrowserExePath()
-        PutIni("config", "Browser", path, Me.path & "\config.ini")
+    Private Sub SaveDefaultBrowser()
+        Dim defaultBrowser As String
+        defaultBrowser = GetDefaultBrowserExePath()
+        PutIni("config", "Browser", defaultBrowser, Me.path & "\config.ini")
     End Sub
     Private Function GetDefaultBrowserExePath() As String
         Return Me._GetDefaultExePath("http\shell\open\command")
@@ -146,7 +146,7 @@ Public Class Form2
 
         Return exePath
     End Function
-    Private Sub main3()
+    Private Sub FillBrowserList()
         Dim keyPath As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\App Paths\"
         ' レジストリキーを開く
         Dim regKey As RegistryKey = Registry.LocalMachine.OpenSubKey(keyPath)
@@ -167,7 +167,7 @@ Public Class Form2
 
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FormBorderStyle = FormBorderStyle.FixedSingle
-        If toppy = 1 Then
+        If wasTopMost = 1 Then
             Me.TopMost = True
         End If
 
@@ -202,7 +202,7 @@ Public Class Form2
         End If
         ' Setting Checked raises CheckedChanged only when the value changes, so Panel1 is synced
         ' here explicitly.
-        browser1()
+        SyncBrowserPanel()
     End Sub
 
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
@@ -215,7 +215,7 @@ Public Class Form2
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If RadioButton1.Checked Then
-            Main2()
+            SaveDefaultBrowser()
         Else
             If Panel1.Enabled Then
                 If RadioButton3.Checked Then
@@ -229,8 +229,8 @@ Public Class Form2
                             Exit Sub
                         End If
                     Else
-                        Main()
-                        If f = 1 Then Exit Sub
+                        SaveListBrowser()
+                        If noPath = 1 Then Exit Sub
                         PutIni("config", "BrowserSelect", "Registry", path & "\config.ini")
                     End If
                 ElseIf RadioButton4.Checked Then
@@ -244,7 +244,7 @@ Public Class Form2
                     Else
                         PutIni("config", "Browser", Label1.Text, path & "\config.ini")
                         PutIni("config", "BrowserSelect", "Files", path & "\config.ini")
-                        overbr = Label1.Text
+                        chosenBrowser = Label1.Text
                     End If
                     br = vbNullString
                 End If
@@ -289,10 +289,10 @@ Public Class Form2
     ''' <summary>
     ''' CreateShortcut opens the existing .lnk file, so TargetPath is the program it points to.
     ''' </summary>
-    Function wsh(ByVal lnkfile As String) As String
+    Function ShortcutTarget(ByVal lnkfile As String) As String
         ' ドラッグ＆ドロップした ショートカット ファイルのパスが取れるようにする
         Dim shortcut As IWshRuntimeLibrary.WshShortcut = wsc.CreateShortcut(lnkfile)
-        wsh = shortcut.TargetPath
+        ShortcutTarget = shortcut.TargetPath
     End Function
 
     Private Sub Label1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Label1.DragDrop
@@ -306,7 +306,7 @@ Public Class Form2
 
         If lnk Then
             'ドロップしたものをショートカットのリンク先に変換
-            Dim cfile As String = Me.wsh(file)
+            Dim cfile As String = Me.ShortcutTarget(file)
             Dim exe As Boolean = HasString(cfile, ".exe")
             'exeのみ受け入れ。それ以外はMsgboxに怒られて終わる
             If exe Then
@@ -361,10 +361,10 @@ Public Class Form2
         If RadioButton3.Checked Then
             ListBox1.Enabled = True
             ' Fills the list only the first time, so toggling the option again adds no duplicates.
-            If i = 0 Then
-                main3()
-                i = 1
-            ElseIf i = 1 Then
+            If listFilled = 0 Then
+                FillBrowserList()
+                listFilled = 1
+            ElseIf listFilled = 1 Then
 
             End If
         Else

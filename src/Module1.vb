@@ -3,7 +3,7 @@ Module Module1
     ''' <summary>
     ''' 1 when the settings dialog switched the main window's TopMost off, else 0.
     ''' </summary>
-    Public toppy As Integer
+    Public wasTopMost As Integer
 
     ''' <summary>
     ''' The stored BrowserSelect value: "Registry" or "Files".
@@ -13,6 +13,6 @@ Module Module1
     ''' <summary>
     ''' The browser newly chosen in the settings dialog, handed to the main window.
     ''' </summary>
-    Public overbr As String
+    Public chosenBrowser As String
 
 End Module

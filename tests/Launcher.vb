@@ -34,9 +34,9 @@ Public MustInherit Class Launcher
         File.Delete(Config)
         File.Delete(History)
         Environment.SetEnvironmentVariable("BROWSER_LOG", BrowserLog)
-        toppy = 0
+        wasTopMost = 0
         brselect = Nothing
-        overbr = Nothing
+        chosenBrowser = Nothing
     End Sub
 
     ''' <summary>
